@@ -5,6 +5,8 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text
 Imports System.ComponentModel
 
+'Alte Kopie des Moduls: die Form nutzt mKartenAmalEditorModul.vb
+#If False Then
 Module mKartenAmalEditorModul
 #Region " Globale DECS "
     'Map
@@ -255,6 +257,7 @@ Module mKartenAmalEditorModul
 
 End Module
 
+#End If
 Public Class MYKARTENAMALEDITORFORM
 
     <STAThread()> _
