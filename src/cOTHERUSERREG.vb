@@ -13,8 +13,7 @@ Public Class cOTHERUSERREG
 	' *******************************************************************************
 	Public Function CheckEXE(ByVal Pfad As String, ByVal Name As String, ByVal Länge As Integer) As Boolean
 		If Not System.IO.File.Exists(Pfad) Then Return False
-		' Der Pfad kommt mit "\" (APIPath), auch wo "/" der Trenner ist.
-		If System.IO.Path.GetFileName(Pfad.Replace("\"c, System.IO.Path.DirectorySeparatorChar)) <> Name Then Return False
+		If System.IO.Path.GetFileName(Pfad) <> Name Then Return False
 		CheckEXE = (New System.IO.FileInfo(Pfad).Length <= Länge)
 	End Function
 
