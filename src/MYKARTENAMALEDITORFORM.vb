@@ -80,8 +80,8 @@ Module mKartenAmalEditorModul
 
         'Draw
         IconIn = 1
-        '19*16
-        For IconY = 0 To 15
+        '19*11
+        For IconY = 0 To 11
             For IconX = 0 To 19
                 ' A cell index is column + row * 20 plus the scroll offset. With Offsets = 43,
                 ' cell (2, 1) reads Karte(65).
@@ -118,9 +118,9 @@ Module mKartenAmalEditorModul
 
         'Draw
         IconIn = 2
-        '19*16
+        '19*11
         'Char Drawing
-        For IconY = 0 To 15
+        For IconY = 0 To 11
             For IconX = 0 To 19
                 nn = Offsets + (IconX * 1 + IconY * 20)
                 If Amal(nn) <> 0 Then
@@ -149,7 +149,7 @@ Module mKartenAmalEditorModul
         Dim Brush As Pen
 
         '19*16
-        Brush = New Pen(Color.Gray)
+        Brush = Pens.Gray
 
         y = 0
         For IconY = 0 To 15
@@ -475,6 +475,9 @@ Public Class MYKARTENAMALEDITORFORM
         XOff = 0 + (e.X \ 32)
         YOff = 0 + (e.Y \ 32)
 
+        'Nur Zellen der Ansicht 10*6
+        If e.X < 0 Or e.Y < 0 Or XOff > 9 Or YOff > 5 Then Exit Sub
+
         'Anzeige Kartensprung
         MPOS = Offsets + (XOff * 1 + YOff * 20)
 
@@ -535,6 +538,9 @@ Public Class MYKARTENAMALEDITORFORM
         'Berechne X/Y
         XOff = 0 + (e.X \ 32)
         YOff = 0 + (e.Y \ 32)
+
+        'Nur Zellen der Ansicht 10*6
+        If e.X < 0 Or e.Y < 0 Or XOff > 9 Or YOff > 5 Then Exit Sub
 
         'Anzeige Kartensprung
         MPOS = Offsets + (XOff * 1 + YOff * 20)
@@ -615,7 +621,7 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub IMPORTICONBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IMPORTICONBUTTON.Click
         If MsgBox("Willst Du wirklich andere Icons laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
-        MYLOADDIALOG.ShowDialog()
+        If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' The old sheet is removed before the new file is read into slot 1. Only the preview
@@ -629,7 +635,7 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub IMPORTSPRITEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IMPORTSPRITEBUTTON.Click
         If MsgBox("Willst Du wirklich andere Sprites laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
-        MYLOADDIALOG.ShowDialog()
+        If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         MYGDI.LöscheBitMap(2)
@@ -641,7 +647,7 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub LOADBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LOADBUTTON.Click
         If MsgBox("Willst Du wirklich die Karte laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
-        MYLOADDIALOG.ShowDialog()
+        If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         LoadMap(MYLOADDIALOG.FileName)
@@ -652,7 +658,7 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub SAVEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SAVEBUTTON.Click
         If MsgBox("Willst Du wirklich die Karte speichern ???", 33, "Programm-Meldung") = 2 Then Exit Sub
-        MYSAVEDIALOG.ShowDialog()
+        If MYSAVEDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYSAVEDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         SaveMap(MYSAVEDIALOG.FileName)

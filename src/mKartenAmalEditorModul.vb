@@ -219,12 +219,12 @@ Module mKartenAmalEditorModul
 		' Eleven vertical and seven horizontal lines, 32 pixels apart, frame the 10 by 6 view of
 		' 320 by 192 pixels.
 		For A = 1 To 11
-			G.DrawLine(New Pen(System.Drawing.Color.DarkGray), dummy, 0, dummy, 192)
+			G.DrawLine(Pens.DarkGray, dummy, 0, dummy, 192)
 			dummy += 32
 		Next A
 		dummy = 0
 		For A = 1 To 7
-			G.DrawLine(New Pen(System.Drawing.Color.DarkGray), 0, dummy, 320, dummy)
+			G.DrawLine(Pens.DarkGray, 0, dummy, 320, dummy)
 			dummy += 32
 		Next A
 

@@ -38,6 +38,11 @@ Public Class EditorTests
 		G.Dispose()
 	End Function
 
+	' Löst ein Ereignis eines Steuerelements aus, wie Windows Forms es bei Maus und Klick tut.
+	Private Sub Auslösen(ByVal Steuerelement As Control, ByVal Name As String, ByVal Args As EventArgs)
+		Steuerelement.GetType().GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Steuerelement, New Object() {Args})
+	End Sub
+
 	Private Sub StarteGDI()
 		MYGDI = New cGDI
 		MYGDI.Aktiviere(325, 196)
@@ -69,6 +74,37 @@ Public Class EditorTests
 		' Rechte Taste
 		PutKarte(65, 0)
 		Assert.Equal(0, GetKarte(65))
+
+		' Ziehen mit der Maus über die Form, auch über den Rand der Ansicht hinaus
+		Offsets = 0
+		IconWahl = 7
+		Using Editor As New MYKARTENAMALEDITORFORM
+			Auslösen(Editor.EDITORPIC, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 2 * 32 + 5, 32 + 5, 0))
+			Assert.Equal(7, GetKarte(22))
+			Auslösen(Editor.EDITORPIC, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, -40, 5, 0))
+			Auslösen(Editor.EDITORPIC, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 10 * 32 + 5, 5, 0))
+			Assert.Equal(0, GetKarte(10))
+		End Using
+	End Sub
+
+	<Fact> Sub AbgebrochenesLadenLädtKeineKarte()
+		Dim Datei As String = Path.Combine(Ordner, "Alt.map")
+		ClrKarte(5)
+		SaveMap(Datei)
+		ClrKarte(9)
+		Using Editor As New MYKARTENAMALEDITORFORM, Antwort As New Timer
+			' Zuvor gewählte Datei; die Meldung bekommt OK, der Datei-Dialog Abbrechen.
+			Editor.MYLOADDIALOG.FileName = Datei
+			Antwort.Interval = 300
+			AddHandler Antwort.Tick, Sub()
+				For Each Dialog As Form In New ArrayList(Application.OpenForms)
+					Dialog.DialogResult = If(Dialog.GetType().Name.Contains("MessageBox"), DialogResult.OK, DialogResult.Cancel)
+				Next
+			End Sub
+			Antwort.Start()
+			Auslösen(Editor.LOADBUTTON, "OnClick", EventArgs.Empty)
+		End Using
+		Assert.Equal(9, GetKarte(0))
 	End Sub
 
 	<Fact> Sub FloodFülltKarteUndLeertAmal()
