@@ -68,18 +68,17 @@ Module mKartenAmalEditorModul
 		Dim yPos As Integer
 
 		I = 0
-		xPos = 0
+		yPos = 0
 		For dummyY = 1 To 6
-			yPos = 0
+			xPos = 0
 			For dummyX = 1 To 10
-				' yPos advances by width and fills the X table, xPos by height and fills the Y
-				' table. With 32, index 13 gives X 96, Y 32.
-				PotXIcon(I) = yPos
-				PotYIcon(I) = xPos
-				yPos += IconBreite
+				' With 32, index 13 gives X 96, Y 32.
+				PotXIcon(I) = xPos
+				PotYIcon(I) = yPos
+				xPos += IconBreite
 				I += 1
 			Next
-			xPos += IconHöhe
+			yPos += IconHöhe
 		Next
 
 	End Sub
@@ -92,17 +91,17 @@ Module mKartenAmalEditorModul
 		Dim xPos As Integer
 		Dim yPos As Integer
 
-		xPos = 0
+		yPos = 0
 		I = 0
 		For dummyY = 1 To 6
-			yPos = 0
+			xPos = 0
 			For dummyX = 1 To 10
-				PotXSprite(I) = yPos
-				PotYSprite(I) = xPos
-				yPos += SpriteBreite
+				PotXSprite(I) = xPos
+				PotYSprite(I) = yPos
+				xPos += SpriteBreite
 				I += 1
 			Next
-			xPos += SpriteHöhe
+			yPos += SpriteHöhe
 		Next
 
 	End Sub
@@ -115,18 +114,18 @@ Module mKartenAmalEditorModul
 		Dim xPos As Integer
 		Dim yPos As Integer
 
-		xPos = 0
+		yPos = 0
 		I = 0
 		' Cell index is row * 20 + column, the same layout HelpMap returns.
 		For dummyY = 1 To 12
-			yPos = 0
+			xPos = 0
 			For dummyX = 1 To 20
-				IconBufferX(I) = yPos
-				IconBufferY(I) = xPos
-				yPos += IconBreite
+				IconBufferX(I) = xPos
+				IconBufferY(I) = yPos
+				xPos += IconBreite
 				I += 1
 			Next
-			xPos += IconHöhe
+			yPos += IconHöhe
 		Next
 
 	End Sub
@@ -139,17 +138,17 @@ Module mKartenAmalEditorModul
 		Dim xPos As Integer
 		Dim yPos As Integer
 
-		xPos = 0
+		yPos = 0
 		I = 0
 		For dummyY = 1 To 12
-			yPos = 0
+			xPos = 0
 			For dummyX = 1 To 20
-				SpriteBufferX(I) = yPos
-				SpriteBufferY(I) = xPos
-				yPos += SpriteBreite
+				SpriteBufferX(I) = xPos
+				SpriteBufferY(I) = yPos
+				xPos += SpriteBreite
 				I += 1
 			Next
-			xPos += SpriteHöhe
+			yPos += SpriteHöhe
 		Next
 
 	End Sub
