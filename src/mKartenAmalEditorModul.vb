@@ -160,7 +160,7 @@ Module mKartenAmalEditorModul
 		Dim I As Integer
 		Dim x As Integer
 		Dim y As Integer
-		Dim dummy As Byte
+		Dim IconNr As Byte
 
 		' TheOffset is the top-left map cell of a 6 by 10 view. Adding 10 after each row of 10
 		' gives a stride of 20, one map row. The last read is TheOffset + 109, which must stay
@@ -170,8 +170,8 @@ Module mKartenAmalEditorModul
 		For dummyY = 1 To 6
 			x = 0
 			For dummyX = 1 To 10
-				dummy = IconBuffer(I)
-				MYGDI.KopiereBitMap(1, x, y, PotXIcon(dummy), PotYIcon(dummy), IconBreite, IconHöhe, False)
+				IconNr = IconBuffer(I)
+				MYGDI.KopiereBitMap(1, x, y, PotXIcon(IconNr), PotYIcon(IconNr), IconBreite, IconHöhe, False)
 				x += IconBreite
 				I += 1
 			Next
@@ -188,17 +188,17 @@ Module mKartenAmalEditorModul
 		Dim I As Integer
 		Dim x As Integer
 		Dim y As Integer
-		Dim dummy As Byte
+		Dim SpriteNr As Byte
 
 		I = 0 + TheOffset
 		y = 0
 		For dummyY = 1 To 6
 			x = 0
 			For dummyX = 1 To 10
-				dummy = AmalBuffer(I)
+				SpriteNr = AmalBuffer(I)
 				' Value 0 marks an empty cell and is not drawn.
-				If (dummy <> 0) Then
-					MYGDI.KopiereBitMap(2, x, y, PotXSprite(dummy), PotYSprite(dummy), SpriteBreite, SpriteHöhe, True)
+				If (SpriteNr <> 0) Then
+					MYGDI.KopiereBitMap(2, x, y, PotXSprite(SpriteNr), PotYSprite(SpriteNr), SpriteBreite, SpriteHöhe, True)
 				End If
 				x += SpriteBreite
 				I += 1
@@ -212,19 +212,19 @@ Module mKartenAmalEditorModul
 	Sub DrawSimpleRaster(ByVal G As Graphics)
 
 		Dim A As Integer
-		Dim dummy As Integer
+		Dim Pos As Integer
 
-		dummy = 0
+		Pos = 0
 		' Eleven vertical and seven horizontal lines, 32 pixels apart, frame the 10 by 6 view of
 		' 320 by 192 pixels.
 		For A = 1 To 11
-			G.DrawLine(Pens.DarkGray, dummy, 0, dummy, 192)
-			dummy += 32
+			G.DrawLine(Pens.DarkGray, Pos, 0, Pos, 192)
+			Pos += 32
 		Next A
-		dummy = 0
+		Pos = 0
 		For A = 1 To 7
-			G.DrawLine(Pens.DarkGray, 0, dummy, 320, dummy)
-			dummy += 32
+			G.DrawLine(Pens.DarkGray, 0, Pos, 320, Pos)
+			Pos += 32
 		Next A
 
 	End Sub
