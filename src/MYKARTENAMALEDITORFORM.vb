@@ -382,20 +382,11 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub ICONSCHOWPIC_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ICONSCHOWPIC.Paint
 
-        Dim sX As Integer
-        Dim sY As Integer
-
-        'Get X
-        sX = PotXIcon(IconWahl)
-
-        'Get Y
-        sY = PotYIcon(IconWahl)
-
         e.Graphics.Clear(Color.Black)
 
         'Drawing
         MYGDI.NeueBitMap(0, 32, 32)
-        MYGDI.CopyBlockBitMap(MYGDI.GetGrafikBitMap(1), sX, sY, MYGDI.GetGrafikBitMap(0), 0, 0, 32, 32, False)
+        MYGDI.CopyBlockBitMap(MYGDI.GetGrafikBitMap(1), PotXIcon(IconWahl), PotYIcon(IconWahl), MYGDI.GetGrafikBitMap(0), 0, 0, 32, 32, False)
         e.Graphics.DrawImage(MYGDI.GetGrafikBitMap(0), 0, 0)
         MYGDI.LöscheBitMap(0)
 
@@ -403,19 +394,11 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub SPRITESHOWPIC_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SPRITESHOWPIC.Paint
 
-        Dim sX As Integer
-        Dim sY As Integer
-
-        'Get X
-        sX = PotXSprite(SpriteWahl)
-        'Get Y
-        sY = PotYSprite(SpriteWahl)
-
         e.Graphics.Clear(Color.Black)
 
         'Drawing
         MYGDI.NeueBitMap(0, 32, 32)
-        MYGDI.CopyBlockBitMap(MYGDI.GetGrafikBitMap(2), sX, sY, MYGDI.GetGrafikBitMap(0), 0, 0, 32, 32, False)
+        MYGDI.CopyBlockBitMap(MYGDI.GetGrafikBitMap(2), PotXSprite(SpriteWahl), PotYSprite(SpriteWahl), MYGDI.GetGrafikBitMap(0), 0, 0, 32, 32, False)
         e.Graphics.DrawImage(MYGDI.GetGrafikBitMap(0), 0, 0)
         MYGDI.LöscheBitMap(0)
 
@@ -581,27 +564,17 @@ Public Class MYKARTENAMALEDITORFORM
 #End Region
 #Region " Bew. der Map "
     Private Sub XSCROLLER_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles XSCROLLER.Scroll
-        Dim XPos As Integer
-        Dim YPos As Integer
-
         XOffsetIcon = XSCROLLER.Value
-        XPos = XSCROLLER.Value
-        YPos = YSCROLLER.Value
         ' The offset is rebuilt from both bars, so either handler gives the same result. X = 3 and
         ' Y = 2 give 3 + 40 = 43.
-        Offsets = (XPos * 1) + (YPos * 20)
+        Offsets = XSCROLLER.Value + YSCROLLER.Value * 20
         EDITORPIC.Refresh()
     End Sub
 
     Private Sub YSCROLLER_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles YSCROLLER.Scroll
-        Dim XPos As Integer
-        Dim YPos As Integer
-
         YOffsetIcon = YSCROLLER.Value
-        XPos = XSCROLLER.Value
-        YPos = YSCROLLER.Value
         ' The same formula as in XSCROLLER_Scroll keeps the two handlers in step.
-        Offsets = (XPos * 1) + (YPos * 20)
+        Offsets = XSCROLLER.Value + YSCROLLER.Value * 20
         EDITORPIC.Refresh()
     End Sub
 

@@ -361,15 +361,12 @@ Module mKartenAmalEditorModul
 
 		Dim xPos As Integer
 		Dim yPos As Integer
-		Dim Pos As Integer
 
-		HelpMap = 0
 		' Integer division maps pixels to a cell: X 70, Y 40 with 32 gives column 2, row 1, index
 		' 22.
 		xPos = 0 + X \ IconBreite
 		yPos = 0 + Y \ IconHöhe
-		Pos = xPos * 1 + yPos * 20
-		HelpMap = Pos
+		HelpMap = xPos * 1 + yPos * 20
 
 	End Function
 
