@@ -581,8 +581,7 @@ Public Class MYKARTENAMALEDITORFORM
 #End Region
 #Region " Button-Klicks "
     Private Sub CLEARBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CLEARBUTTON.Click
-        ' Style 33 is OK/Cancel with a question icon. A return of 2 means Cancel.
-        If MsgBox("Willst Du wirklich alles löschen ???", 33, "Programm-Meldung") = 2 Then Exit Sub
+        If MsgBox("Willst Du wirklich alles löschen ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "Programm-Meldung") = MsgBoxResult.Cancel Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' Flood fills every tile with the selected icon and clears all figures to 0.
         ClrKarte(IconWahl)
@@ -593,7 +592,7 @@ Public Class MYKARTENAMALEDITORFORM
     End Sub
 
     Private Sub IMPORTICONBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IMPORTICONBUTTON.Click
-        If MsgBox("Willst Du wirklich andere Icons laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
+        If MsgBox("Willst Du wirklich andere Icons laden ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "Programm-Meldung") = MsgBoxResult.Cancel Then Exit Sub
         If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -607,7 +606,7 @@ Public Class MYKARTENAMALEDITORFORM
     End Sub
 
     Private Sub IMPORTSPRITEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IMPORTSPRITEBUTTON.Click
-        If MsgBox("Willst Du wirklich andere Sprites laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
+        If MsgBox("Willst Du wirklich andere Sprites laden ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "Programm-Meldung") = MsgBoxResult.Cancel Then Exit Sub
         If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -619,7 +618,7 @@ Public Class MYKARTENAMALEDITORFORM
     End Sub
 
     Private Sub LOADBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LOADBUTTON.Click
-        If MsgBox("Willst Du wirklich die Karte laden ???", 33, "Programm-Meldung") = 2 Then Exit Sub
+        If MsgBox("Willst Du wirklich die Karte laden ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "Programm-Meldung") = MsgBoxResult.Cancel Then Exit Sub
         If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYLOADDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -630,7 +629,7 @@ Public Class MYKARTENAMALEDITORFORM
     End Sub
 
     Private Sub SAVEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SAVEBUTTON.Click
-        If MsgBox("Willst Du wirklich die Karte speichern ???", 33, "Programm-Meldung") = 2 Then Exit Sub
+        If MsgBox("Willst Du wirklich die Karte speichern ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "Programm-Meldung") = MsgBoxResult.Cancel Then Exit Sub
         If MYSAVEDIALOG.ShowDialog() <> DialogResult.OK Then Exit Sub
         If MYSAVEDIALOG.FileName = "" Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -643,8 +642,7 @@ Public Class MYKARTENAMALEDITORFORM
 
     Private Sub MYKARTENAMALEDITORFORM_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Beep()
-        ' A return of 1 means OK, and only then is closing allowed.
-        If MsgBox("Soll das Programm wirklich beendet werden ???", 33, "System-Meldung") = 1 Then
+        If MsgBox("Soll das Programm wirklich beendet werden ???", MsgBoxStyle.Question + MsgBoxStyle.OKCancel, "System-Meldung") = MsgBoxResult.Ok Then
             e.Cancel = False
         Else
             e.Cancel = True
